@@ -1,0 +1,51 @@
+Public Class FTDISetup
+
+    Public Sub New()
+        InitializeComponent()
+        AddHandler Me.Load, AddressOf FTDISetup_Load
+    End Sub
+
+    Private Sub btnEEProm_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnEEProm.Click
+
+        Main.myEEinfo.Description = txtDescr.Text
+        Main.myEEinfo.Manufacturer = txtManufact.Text
+        Dim myProd As UInt16
+        ' Parses hex, so "DA6A" becomes 55914. Empty or non-hex text throws FormatException, and
+        ' values above FFFF throw OverflowException, before the Try.
+        myProd = Convert.ToUInt16(txtProdID.Text, 16)
+        Main.myEEinfo.ProductID = myProd
+        Main.myEEinfo.SerialNumber = txtFsn.Text
+        Try
+            Main.ftStatus = Main.myFTDI.WriteFT232BEEPROM(Main.myEEinfo)
+
+        Catch ex As FTD2XX_NET.FTDI.FT_EXCEPTION
+            MsgBox("Exception thrown when calling write eeprom")
+        End Try
+
+        ' ftStatus is only assigned when the write returns without throwing.
+        If (Main.ftStatus <> FTD2XX_NET.FTDI.FT_STATUS.FT_OK) Then
+            MsgBox("frailed to wrte device eeprom")
+        End If
+        Main.Enabled = True
+        Close()
+
+    End Sub
+
+    Private Sub btnCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCancel.Click
+
+        Main.Enabled = True
+        Close()
+
+    End Sub
+
+    ''' <summary>
+    ''' Also covers closing from the title bar.
+    ''' </summary>
+    Private Sub FTDISetup_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+
+        Main.Enabled = True
+
+    End Sub
+
+
+End Class
