@@ -19,8 +19,8 @@ Partial Public NotInheritable Class AboutBox1
         Me.TextBoxDescription.Text = My.Application.Info.Description
         ' Firmware and instrument name are read from myAmp.glob only when the form loads,
         ' replacing the designer placeholder text.
-        LabelFirmware.Text = myAmp.glob.firmwareVer
-        LabelInstrumentName.Text = myAmp.glob.instrumentName
+        LabelFirmware.Text = Main.myAmp.glob.firmwareVer
+        LabelInstrumentName.Text = Main.myAmp.glob.instrumentName
 
     End Sub
     Private Sub OKButton_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OKButton.Click

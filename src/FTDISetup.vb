@@ -5,6 +5,10 @@ Public Class FTDISetup
         AddHandler Me.Load, AddressOf FTDISetup_Load
     End Sub
 
+    Private Sub FTDISetup_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        Main.ShowEEPROM(Me)
+    End Sub
+
     Private Sub btnEEProm_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnEEProm.Click
 
         Main.myEEinfo.Description = txtDescr.Text

@@ -312,7 +312,7 @@ Public Class Main
             MsgBox("failed to get device list (error " & ftStatus.ToString() & ")")
             Exit Sub
         End If
-        ' The cbInstruments index is later used directly as a myDevList index.
+        ' cbInstruments lists only the Model 4000 cables, so a pick is found in myDevList by its serial.
         For i As Integer = 0 To (deviceCount - 1)
             If myDevList(i).Description = "Model 4000 MultiRecord" Then
                 cbInstruments.Items.Add(myDevList(i).SerialNumber.ToString)
@@ -338,7 +338,7 @@ Public Class Main
         Dim getBytes() As Byte = New Byte(6) {}
         connected = False
         RemoveHandler cbInstruments.SelectedIndexChanged, AddressOf cbInstruments_SelectedIndexChanged
-        activeDevice = cbInstruments.SelectedIndex
+        activeDevice = Array.FindIndex(myDevList, Function(d) d IsNot Nothing AndAlso d.SerialNumber = CStr(cbInstruments.SelectedItem))
         myFTDI.Close()
         ftStatus = myFTDI.OpenBySerialNumber(myDevList(activeDevice).SerialNumber)
         If (ftStatus <> DirectCast(FT_STATUS.FT_OK, FT_STATUS)) Then
@@ -918,7 +918,7 @@ Public Class Main
         Dim reply As String
         Dim myenc As New UTF8Encoding()
         If byteArray(0) = &H81 And byteArray(byteArray.Length - 2) = &H81 Then
-            Dim parseBytes((byteArray.Length - 6)) As Byte
+            Dim parseBytes((byteArray.Length - 7)) As Byte
             Array.Copy(byteArray, 3, parseBytes, 0, (byteArray.Length - 6))
             reply = myenc.GetString(parseBytes)
             Return reply
@@ -1401,6 +1401,29 @@ Public Class Main
             End Try
             AddHandler cbInstruments.SelectedIndexChanged, AddressOf cbInstruments_SelectedIndexChanged
         End If
+    End Sub
+
+    ''' <summary>
+    ''' Reads the open cable's EEPROM into myEEinfo, so that a later WriteFT232BEEPROM keeps every field
+    ''' it does not set, and shows it in the current-settings labels of FTDISetup and dlgSetup.
+    ''' </summary>
+    Friend Shared Sub ShowEEPROM(ByVal frm As Form)
+        Dim devType As FT_DEVICE
+        myFTDI.GetDeviceType(devType)
+        ftStatus = myFTDI.ReadFT232BEEPROM(myEEinfo)
+        If (ftStatus <> FT_STATUS.FT_OK) Then
+            MsgBox("failed to read device eeprom (error " & ftStatus.ToString() & ")")
+        End If
+        frm.Controls("lbDevice").Text = "Device: " & devType.ToString()
+        frm.Controls("lbVendor").Text = "Vendor ID: " & Hex(myEEinfo.VendorID)
+        frm.Controls("lbProd").Text = "Product ID: " & Hex(myEEinfo.ProductID)
+        frm.Controls("lbManufact").Text = "Manufacturer: " & myEEinfo.Manufacturer
+        frm.Controls("lbManufactID").Text = "Manufacturer ID: " & myEEinfo.ManufacturerID
+        frm.Controls("lbDescr").Text = "Description: " & myEEinfo.Description
+        frm.Controls("lbSerNum").Text = "Ser Num: " & myEEinfo.SerialNumber
+        frm.Controls("lbMaxPow").Text = "Max Power: " & myEEinfo.MaxPower & " mA"
+        frm.Controls("lbSelf").Text = "Self Powered: " & myEEinfo.SelfPowered
+        frm.Controls("lbRemote").Text = "Remote Wakeup: " & myEEinfo.RemoteWakeup
     End Sub
 
     Private Sub mnuUSBRefresh_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuUSBRefresh.Click

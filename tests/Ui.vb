@@ -1,0 +1,113 @@
+Imports System.Collections.Concurrent
+Imports System.Reflection
+Imports System.Runtime.ExceptionServices
+Imports System.Threading
+
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>
+''' Runs the program on one UI thread, since My.Forms keeps its default instances per thread, and
+''' answers the modal windows it opens: each message box is read into Messages and closed, each other
+''' modal window gets the next queued answer.
+''' </summary>
+Friend Module Ui
+    Friend ReadOnly Messages As New List(Of String)
+    Private ReadOnly answers As New Queue(Of Action(Of Form))
+    Private ReadOnly answered As New List(Of Form)
+    Private ReadOnly errors As New List(Of Exception)
+    Private ReadOnly work As New BlockingCollection(Of Action)
+
+    Sub New()
+        Dim uiThread As New Thread(
+            Sub()
+                AddHandler Application.ThreadException, Sub(s, e) errors.Add(e.Exception)
+                Dim watcher As New System.Windows.Forms.Timer With {.Interval = 50, .Enabled = True}
+                AddHandler watcher.Tick, AddressOf Watch
+                For Each action As Action In work.GetConsumingEnumerable()
+                    action()
+                Next
+            End Sub)
+        uiThread.IsBackground = True
+        uiThread.SetApartmentState(ApartmentState.STA)
+        uiThread.Start()
+    End Sub
+
+    ''' <summary>
+    ''' Runs a test's steps on the UI thread and rethrows what failed there, in a handler too.
+    ''' </summary>
+    Friend Sub Run(ByVal steps As Action)
+        Dim failure As Exception = Nothing
+        Using done As New ManualResetEventSlim()
+            work.Add(Sub()
+                         Try
+                             steps()
+                             If errors.Count > 0 Then failure = errors(0)
+                         Catch ex As Exception
+                             failure = ex
+                         End Try
+                         errors.Clear()
+                         done.Set()
+                     End Sub)
+            done.Wait()
+        End Using
+        If failure IsNot Nothing Then ExceptionDispatchInfo.Capture(failure).Throw()
+    End Sub
+
+    Friend Sub Answer(ByVal handler As Action(Of Form))
+        answers.Enqueue(handler)
+    End Sub
+
+    Private Sub Watch(ByVal sender As Object, ByVal e As EventArgs)
+        answered.RemoveAll(Function(f) Not f.Visible)
+        For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
+            If Not f.Modal OrElse Not f.Visible OrElse answered.Contains(f) Then Continue For
+            If f.GetType().Name = "MessageBoxForm" Then
+                answered.Add(f)
+                Messages.Add(CStr(f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f)))
+                f.Close()
+            ElseIf answers.Count > 0 Then
+                answered.Add(f)
+                answers.Dequeue()(f)
+            End If
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' Lets the forms handle what is waiting for them, for about the given time.
+    ''' </summary>
+    Friend Sub Pump(Optional ByVal milliseconds As Integer = 200)
+        Dim clock As Stopwatch = Stopwatch.StartNew()
+        Do
+            Application.DoEvents()
+            Thread.Sleep(10)
+        Loop While clock.ElapsedMilliseconds < milliseconds
+    End Sub
+
+    ''' <summary>
+    ''' As after a fresh start with these cables attached: every window closed, no cable open, nothing chosen.
+    ''' </summary>
+    Friend Sub Restart(ParamArray cables() As SimulatedCable)
+        For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
+            f.Close()
+        Next
+        Main.myFTDI.Close()
+        Main.connected = False
+        Main.activeDevice = -1
+        Main.lastFile = String.Empty
+        SimulatedCable.Attached.Clear()
+        SimulatedCable.Attached.AddRange(cables)
+        Messages.Clear()
+        answers.Clear()
+    End Sub
+
+    ''' <summary>
+    ''' Starts the main window and picks the first instrument, as a user would.
+    ''' </summary>
+    Friend Function Connect(ParamArray cables() As SimulatedCable) As Main
+        Restart(cables)
+        Dim window As Main = Program.Forms.Main
+        window.Show()
+        window.cbInstruments.SelectedIndex = 0
+        Return window
+    End Function
+End Module
