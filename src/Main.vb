@@ -287,7 +287,11 @@ Public Class Main
 
 
 #Region "Main functions for amplifier control"
-    Friend Sub Main_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    ''' <summary>
+    ''' Runs once the window is shown, not on Load: under Mono a main window that Get_Devices disables
+    ''' during Load takes no more mouse input once FTDISetup enables it again.
+    ''' </summary>
+    Friend Sub Main_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Shown
         frmMain = Me
         Try
             Get_Devices()

@@ -9,13 +9,7 @@ Public Class StartTests
                    Restart(New SimulatedCable("Model 4000 MultiRecord", "PN400001"), New SimulatedCable("Other FTDI device", "OT1"),
                            New SimulatedCable("Model 4000 MultiRecord", "PN400002"))
                    Dim listed As String() = Nothing
-                   Dim window As Main = Program.Forms.Main
-                   AddHandler window.Shown, Sub()
-                                                listed = window.cbInstruments.Items.Cast(Of String)().ToArray()
-                                                window.Close()
-                                            End Sub
-                   Dim app As New ElreNex.My.MyApplication()
-                   app.Run(New String() {})
+                   Start(Sub(window) listed = window.cbInstruments.Items.Cast(Of String)().ToArray())
                    Assert.Equal({"PN400001", "PN400002"}, listed)
                End Sub)
     End Sub
@@ -35,7 +29,7 @@ Public Class StartTests
                    Assert.Equal("200 ", window.gain.Items(7))
                    Assert.Equal("20 kHz", window.ChannelData.Rows(5).Cells(4).Value)
                    Assert.Equal("100 ", window.ChannelData.Rows(5).Cells(5).Value)
-                   Assert.Equal({"4000 v1.07", "40000001", "Model 4000"},
+                   Assert.Equal({"4000 v1.07", "PN400001", "Model 4000"},
                                 {Main.myAmp.glob.firmwareVer, Main.myAmp.glob.serialNumber, Main.myAmp.glob.instrumentName})
                    Assert.True(window.rb60Hz.Checked And window.rbRefGND.Checked)
                End Sub)

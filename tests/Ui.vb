@@ -101,6 +101,30 @@ Friend Module Ui
     End Sub
 
     ''' <summary>
+    ''' Starts the program as its own start does and runs the steps once the main window is shown;
+    ''' the window is closed after them, which ends the start.
+    ''' </summary>
+    Friend Sub Start(ByVal steps As Action(Of Main))
+        Dim window As Main = Program.Forms.Main
+        AddHandler window.Shown, Sub()
+                                     Try
+                                         steps(window)
+                                     Finally
+                                         window.Close()
+                                     End Try
+                                 End Sub
+        Call New ElreNex.My.MyApplication().Run(New String() {})
+    End Sub
+
+    ''' <summary>
+    ''' Whether the window's X11 handle takes input: under Mono it can stay disabled while Enabled is True.
+    ''' </summary>
+    Friend Function TakesInput(ByVal window As Form) As Boolean
+        Dim xplat As Type = GetType(Form).Assembly.GetType("System.Windows.Forms.XplatUI")
+        Return CBool(xplat.GetMethod("IsEnabled", BindingFlags.Static Or BindingFlags.NonPublic).Invoke(Nothing, {window.Handle}))
+    End Function
+
+    ''' <summary>
     ''' Starts the main window and picks the first instrument, as a user would.
     ''' </summary>
     Friend Function Connect(ParamArray cables() As SimulatedCable) As Main

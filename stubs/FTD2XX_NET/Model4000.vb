@@ -6,7 +6,7 @@ Public Class Model4000
     Public NumBoxes As Byte = 1
     Public FirmwareVersion As String = "4000 v1.07"
     Public InstrumentName As String = "Model 4000"
-    Public SerialNumber As String = "40000001"
+    Public SerialNumber As String
     ''' <summary>
     ''' Set up for DB25 chaining: the identity answers &amp;HCE and the hardware configuration 206.
     ''' </summary>

@@ -41,6 +41,7 @@ Public Class SimulatedCable
         Me.SerialNumber = serialNumber
         LocId = nextLocation
         nextLocation += 1UI
+        Instrument.SerialNumber = serialNumber
         Eeprom.VendorID = &H403
         Eeprom.ManufacturerID = "FT"
         Eeprom.Description = description
