@@ -620,7 +620,7 @@ Public Class Main
                 Else
                     myAmp.glob.referenceSource = BinByte2num(getByte(3), 3, 1)
                     myAmp.glob.CalOn = BinByte2num(getByte(3), 2, 1)
-                    myAmp.glob.CalGain = BinByte2num(getByte(3), 3, 2)
+                    myAmp.glob.CalGain = BinByte2num(getByte(3), 0, 2)
                     Return True
                 End If
             Else : Return False
@@ -700,7 +700,7 @@ Public Class Main
     End Function
 
     ''' <summary>
-    ''' Same box numbering as SaveFlashBlock. Success only when reply byte 2 is 195; the device gets
+    ''' Same box numbering and layout as SaveFlashBlock. Success only when reply byte 2 is 195; the device gets
     ''' 2 s.
     ''' </summary>
     Private Function DRADEREX_MSG_WriteChanBlock(ByVal box As Byte) As Boolean
@@ -711,8 +711,8 @@ Public Class Main
         If box < 8 Then
             For i As Integer = 0 To 31
                 'byte 0
-                sendBytes((i * 2) + 2) = (CByte(myAmp.chan(i + box * 32).Notch << 4) Or _
-                                          CByte(myAmp.glob.lineFrequency << 3) Or _
+                sendBytes((i * 2) + 2) = (CByte(myAmp.chan(i + box * 32).Notch << 5) Or _
+                                          CByte(myAmp.glob.lineFrequency << 4) Or _
                                           CByte(myAmp.chan(i + box * 32).HighPass << 1) Or _
                                           CByte(myAmp.chan(i + box * 32).Off))
                 'byte1;

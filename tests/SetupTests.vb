@@ -8,7 +8,7 @@ Public Class SetupTests
         Ui.Run(Sub()
                    Dim blank As New SimulatedCable("DLP-USB232M", "FT000001")
                    blank.Eeprom.MaxPower = 90
-                   Restart(New SimulatedCable("Model 4000 MultiRecord", "PN400001"), blank)
+                   Restart(Model4000Cable(), blank)
                    Dim listed As String() = Nothing
                    Start(Sub(window)
                              Dim setup As FTDISetup = Program.Forms.FTDISetup
@@ -52,7 +52,7 @@ Public Class SetupTests
     <Fact>
     Public Sub SetupParamsWritesNameAndSerial()
         Ui.Run(Sub()
-                   Dim cable As New SimulatedCable("Model 4000 MultiRecord", "PN400001")
+                   Dim cable As SimulatedCable = Model4000Cable()
                    Dim window As Main = Connect(cable)
                    Dim shown As String() = Nothing
                    Answer(Sub(dialog)

@@ -6,7 +6,7 @@ Public Class StartTests
     <Fact>
     Public Sub StartListsTheAmplifiersBySerial()
         Ui.Run(Sub()
-                   Restart(New SimulatedCable("Model 4000 MultiRecord", "PN400001"), New SimulatedCable("Other FTDI device", "OT1"),
+                   Restart(Model4000Cable(), New SimulatedCable("Other FTDI device", "OT1"),
                            New SimulatedCable("Model 4000 MultiRecord", "PN400002"))
                    Dim listed As String() = Nothing
                    Start(Sub(window) listed = window.cbInstruments.Items.Cast(Of String)().ToArray())
@@ -17,7 +17,7 @@ Public Class StartTests
     <Fact>
     Public Sub ConnectReadsTheInstrumentIntoTheGrid()
         Ui.Run(Sub()
-                   Dim cable As New SimulatedCable("Model 4000 MultiRecord", "PN400001")
+                   Dim cable As SimulatedCable = Model4000Cable()
                    cable.Instrument.HardwareConfig(131 + 14) = 2
                    cable.Instrument.Flash(0)(2 * 5 + 1) = (6 << 3) Or 7
                    Dim window As Main = Connect(New SimulatedCable("Other FTDI device", "OT1"), cable)
@@ -38,7 +38,7 @@ Public Class StartTests
     <Fact>
     Public Sub ConnectRefusesAnInstrumentChainedByDB25()
         Ui.Run(Sub()
-                   Dim cable As New SimulatedCable("Model 4000 MultiRecord", "PN400001")
+                   Dim cable As SimulatedCable = Model4000Cable()
                    cable.Instrument.ChainedByDB25 = True
                    Dim window As Main = Connect(cable)
 
@@ -51,7 +51,7 @@ Public Class StartTests
     <Fact>
     Public Sub AboutShowsFirmwareAndName()
         Ui.Run(Sub()
-                   Dim window As Main = Connect(New SimulatedCable("Model 4000 MultiRecord", "PN400001"))
+                   Dim window As Main = Connect(Model4000Cable())
                    window.AboutToolStripMenuItem.PerformClick()
 
                    Assert.Equal("4000 v1.07", Program.Forms.AboutBox1.LabelFirmware.Text)
@@ -62,7 +62,7 @@ Public Class StartTests
     <Fact>
     Public Sub ExitClosesTheCable()
         Ui.Run(Sub()
-                   Dim cable As New SimulatedCable("Model 4000 MultiRecord", "PN400001")
+                   Dim cable As SimulatedCable = Model4000Cable()
                    Dim window As Main = Connect(cable)
                    Assert.True(Main.myFTDI.IsOpen)
                    window.ExitToolStripMenuItem.PerformClick()

@@ -57,6 +57,23 @@ Friend Module Ui
         answers.Enqueue(handler)
     End Sub
 
+    ''' <summary>
+    ''' Answers the next file dialog as a user would: the path typed as the file name, then Save or Open.
+    ''' </summary>
+    Friend Sub AnswerFile(ByVal path As String)
+        Answer(Sub(dialog)
+                   dialog.Controls.OfType(Of ComboBox)().Where(Function(c) c.GetType() Is GetType(ComboBox)).OrderBy(Function(c) c.Top).First().Text = path
+                   dialog.Controls.OfType(Of Button)().First(Function(b) b.Text = "Save" Or b.Text = "Open").PerformClick()
+               End Sub)
+    End Sub
+
+    ''' <summary>
+    ''' A click on a cell's content, as the grid reports it.
+    ''' </summary>
+    Friend Sub ClickCell(ByVal grid As DataGridView, ByVal column As Integer, ByVal row As Integer)
+        GetType(DataGridView).GetMethod("OnCellContentClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(grid, {New DataGridViewCellEventArgs(column, row)})
+    End Sub
+
     Private Sub Watch(ByVal sender As Object, ByVal e As EventArgs)
         answered.RemoveAll(Function(f) Not f.Visible)
         For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
@@ -122,6 +139,10 @@ Friend Module Ui
     Friend Function TakesInput(ByVal window As Form) As Boolean
         Dim xplat As Type = GetType(Form).Assembly.GetType("System.Windows.Forms.XplatUI")
         Return CBool(xplat.GetMethod("IsEnabled", BindingFlags.Static Or BindingFlags.NonPublic).Invoke(Nothing, {window.Handle}))
+    End Function
+
+    Friend Function Model4000Cable() As SimulatedCable
+        Return New SimulatedCable("Model 4000 MultiRecord", "PN400001")
     End Function
 
     ''' <summary>
