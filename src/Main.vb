@@ -700,8 +700,8 @@ Public Class Main
     End Function
 
     ''' <summary>
-    ''' Same box numbering and layout as SaveFlashBlock. Success only when reply byte 2 is 195; the device gets
-    ''' 2 s.
+    ''' Same box numbering and layout as SaveFlashBlock. Success only when reply byte 2 is 195; the
+    ''' device gets 2 s.
     ''' </summary>
     Private Function DRADEREX_MSG_WriteChanBlock(ByVal box As Byte) As Boolean
         Dim sendBytes As Byte() = New Byte(67) {}
