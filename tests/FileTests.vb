@@ -5,35 +5,43 @@ Imports System.IO
 ''' </summary>
 Public Class FileTests
 
+    Private Shared Function Tabbed(ParamArray fields() As Object) As String
+        Return String.Join(vbTab, fields)
+    End Function
+
+    Private Shared Function NewFileName() As String
+        Return Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString() & ".am2")
+    End Function
+
     ''' <summary>
     ''' A settings file of the given channel rows: channel number, Off, HighPass, Notch, LowPass, Gain.
     ''' </summary>
     Private Shared Function SettingsFile(ByVal header As String, ByVal rows As IEnumerable(Of String), ByVal trailer As String) As String
-        Dim fileName As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString() & ".am2")
+        Dim fileName As String = NewFileName()
         File.WriteAllLines(fileName, {header}.Concat(rows).Concat({trailer}))
         Return fileName
     End Function
 
-    Private Shared ReadOnly Header As String = "Channel" & vbTab & "Enable" & vbTab & "HighPass" & vbTab & "Notch" & vbTab & "LowPass" & vbTab & "Gain"
+    Private Shared ReadOnly Header As String = Tabbed("Channel", "Enable", "HighPass", "Notch", "LowPass", "Gain")
 
     <Fact>
     Public Sub SaveAsThenSaveWriteTheSettings()
         Ui.Run(Sub()
                    Dim window As Main = Connect(Model4000Cable())
-                   Dim fileName As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString() & ".am2")
+                   Dim fileName As String = NewFileName()
                    AnswerFile(fileName)
                    window.SaveAsToolStripMenuItem.PerformClick()
                    Dim written() As String = File.ReadAllLines(fileName)
                    Assert.Equal(34, written.Length)
                    Assert.Equal(Header, written(0))
-                   Assert.Equal("1" & vbTab & "0" & vbTab & "2" & vbTab & "0" & vbTab & "5" & vbTab & "3", written(1))
+                   Assert.Equal(Tabbed("1", "0", "2", "0", "5", "3"), written(1))
 
                    window.rbRefHS.PerformClick()
                    ClickCell(window.ChannelData, 1, 31)
                    window.SaveToolStripMenuItem.PerformClick()
                    written = File.ReadAllLines(fileName)
-                   Assert.Equal("32" & vbTab & "1" & vbTab & "2" & vbTab & "0" & vbTab & "5" & vbTab & "3", written(32))
-                   Assert.Equal("Line:" & vbTab & "0" & vbTab & "Bus:" & vbTab & "1" & vbTab & "CalSig:" & vbTab & "0" & vbTab & "CalGain:" & vbTab & "0", written(33))
+                   Assert.Equal(Tabbed("32", "1", "2", "0", "5", "3"), written(32))
+                   Assert.Equal(Tabbed("Line:", "0", "Bus:", "1", "CalSig:", "0", "CalGain:", "0"), written(33))
                End Sub)
     End Sub
 
@@ -42,8 +50,8 @@ Public Class FileTests
         Ui.Run(Sub()
                    Dim cable As SimulatedCable = Model4000Cable()
                    Dim window As Main = Connect(cable)
-                   Dim rows = Enumerable.Range(1, 64).Select(Function(n) String.Join(vbTab, n, n Mod 2, n Mod 8, (n \ 2) Mod 2, (n + 3) Mod 8, n \ 8 Mod 8))
-                   AnswerFile(SettingsFile(Header, rows, "Line:" & vbTab & "0" & vbTab & "Bus:" & vbTab & "1" & vbTab & "CalSig:" & vbTab & "0" & vbTab & "CalGain:" & vbTab & "3"))
+                   Dim rows = Enumerable.Range(1, 64).Select(Function(n) Tabbed(n, n Mod 2, n Mod 8, (n \ 2) Mod 2, (n + 3) Mod 8, n \ 8 Mod 8))
+                   AnswerFile(SettingsFile(Header, rows, Tabbed("Line:", "0", "Bus:", "1", "CalSig:", "0", "CalGain:", "3")))
                    window.OpenToolStripMenuItem.PerformClick()
 
                    Assert.Empty(Messages)
@@ -66,7 +74,7 @@ Public Class FileTests
                    Restart()
                    Dim window As Main = Program.Forms.Main
                    window.Show()
-                   AnswerFile(SettingsFile("Chan" & vbTab & "Enable", {"1" & vbTab & "0" & vbTab & "1" & vbTab & "0" & vbTab & "1" & vbTab & "1"}, "Line:" & vbTab & "0"))
+                   AnswerFile(SettingsFile(Tabbed("Chan", "Enable"), {Tabbed("1", "0", "1", "0", "1", "1")}, Tabbed("Line:", "0")))
                    window.OpenToolStripMenuItem.PerformClick()
 
                    Assert.Equal({"File Read Error"}, Messages)
@@ -80,8 +88,8 @@ Public Class FileTests
                    Restart()
                    Dim window As Main = Program.Forms.Main
                    window.Show()
-                   Dim rows = Enumerable.Range(1, 32).Select(Function(n) String.Join(vbTab, n, 0, 3, 1, 4, If(n = 7, 9, 5)))
-                   AnswerFile(SettingsFile(Header, rows, "Line:" & vbTab & "1" & vbTab & "Bus:" & vbTab & "0" & vbTab & "CalSig:" & vbTab & "0" & vbTab & "CalGain:" & vbTab & "0"))
+                   Dim rows = Enumerable.Range(1, 32).Select(Function(n) Tabbed(n, 0, 3, 1, 4, If(n = 7, 9, 5)))
+                   AnswerFile(SettingsFile(Header, rows, Tabbed("Line:", "1", "Bus:", "0", "CalSig:", "0", "CalGain:", "0")))
                    window.OpenToolStripMenuItem.PerformClick()
 
                    Assert.Contains("Bad gn row:6 VAL:9", Assert.Single(Messages))
@@ -100,8 +108,8 @@ Public Class FileTests
                        Dim window As Main = Connect(cable)
                        cable.Instrument.HardwareConfig(2) = status
                        cable.Instrument.HardwareConfig(131 + 14) = 2
-                       Dim rows = Enumerable.Range(1, 32).Select(Function(n) String.Join(vbTab, n, 0, 7, 0, 0, 0))
-                       AnswerFile(SettingsFile(Header, rows, "Line:" & vbTab & "0" & vbTab & "Bus:" & vbTab & "0" & vbTab & "CalSig:" & vbTab & "0" & vbTab & "CalGain:" & vbTab & "0"))
+                       Dim rows = Enumerable.Range(1, 32).Select(Function(n) Tabbed(n, 0, 7, 0, 0, 0))
+                       AnswerFile(SettingsFile(Header, rows, Tabbed("Line:", "0", "Bus:", "0", "CalSig:", "0", "CalGain:", "0")))
                        window.OpenToolStripMenuItem.PerformClick()
 
                        Assert.Contains(If(status = 205, "Error", "DB25"), Messages(0))

@@ -90,17 +90,6 @@ Friend Module Ui
     End Sub
 
     ''' <summary>
-    ''' Lets the forms handle what is waiting for them, for about the given time.
-    ''' </summary>
-    Friend Sub Pump(Optional ByVal milliseconds As Integer = 200)
-        Dim clock As Stopwatch = Stopwatch.StartNew()
-        Do
-            Application.DoEvents()
-            Thread.Sleep(10)
-        Loop While clock.ElapsedMilliseconds < milliseconds
-    End Sub
-
-    ''' <summary>
     ''' As after a fresh start with these cables attached: every window closed, no cable open, nothing chosen.
     ''' </summary>
     Friend Sub Restart(ParamArray cables() As SimulatedCable)

@@ -26,10 +26,6 @@ Public Class Model4000
     ''' The settings in force, in the layout of Flash, as last sent by block or by channel.
     ''' </summary>
     Public ReadOnly Live(8)() As Byte
-    ''' <summary>
-    ''' Every message received, oldest first.
-    ''' </summary>
-    Public ReadOnly Messages As New List(Of Byte())
     Private loaded() As Byte
 
     Public Sub New()
@@ -53,7 +49,6 @@ Public Class Model4000
     End Sub
 
     Friend Function Receive(ByVal message As Byte()) As Byte()
-        Messages.Add(message)
         Dim cmd As Byte = message(0)
         Select Case cmd
             Case &HA8
