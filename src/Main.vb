@@ -125,14 +125,14 @@ Public Class Main
         Dim currBox As Integer
         Dim mystr() As String = New String(8) {}
         Dim readHead As String = "Chan" + ControlChars.Tab + "Enable" + ControlChars.Tab + "HighPas" + ControlChars.Tab + "Notch" + ControlChars.Tab + "LowPass" + ControlChars.Tab + "Gain"
-        ' Room for 258 channel rows; the array is trimmed after reading.
-        myAmp.chan = New AmpCh(257) {}
         Try
             fd.InitialDirectory = lastPath
             fd.Filter = "DRADEREX files(*.am2)|*.am2|Text Files (*.txt)|*.txt|All Files (*.*)|*.*"
 
             Panel1.Enabled = False
             If fd.ShowDialog(Me) = DialogResult.OK Then
+                ' Room for 258 channel rows; the array is trimmed after reading.
+                myAmp.chan = New AmpCh(257) {}
 
                 ChannelData.Rows.Clear()
                 ChannelData.Enabled = True
@@ -247,6 +247,8 @@ Public Class Main
                     groupLine.Visible = True
                 Else : MsgBox("File Does Not Exist")
                 End If
+            Else
+                Panel1.Enabled = True
             End If
         Catch ex As Exception
             ' Any exception in the load lands here, including a bad trailer value, and the title
@@ -1384,6 +1386,7 @@ Public Class Main
                 Exit Sub
             End If
             ftStatus = myFTDI.CyclePort()
+            connected = False
             deviceCount = 0
             cbInstruments.Text = ""
             cbInstruments.Items.Clear()
@@ -1434,6 +1437,7 @@ Public Class Main
         Dim retries As Integer = 0
         mnuSaveToFlash.Enabled = False
         ftStatus = myFTDI.CyclePort()
+        connected = False
         deviceCount = 0
         cbInstruments.Text = ""
         cbInstruments.Items.Clear()

@@ -20,16 +20,19 @@ Public Class dlgRange
 
         ' Columns 2, 4 and 5 of the main table must be combo columns, or the assignment throws.
         dgvItem = Main.ChannelData.Columns(2)
+        cbHP.Items.Clear()
         For Each tmp In dgvItem.Items
             cbHP.Items.Add(tmp)
         Next
 
         dgvItem = Main.ChannelData.Columns(4)
+        cbLP.Items.Clear()
         For Each tmp In dgvItem.Items
             cbLP.Items.Add(tmp)
         Next
 
         dgvItem = Main.ChannelData.Columns(5)
+        cbGain.Items.Clear()
         For Each tmp In dgvItem.Items
             cbGain.Items.Add(tmp)
         Next

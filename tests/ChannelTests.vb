@@ -39,8 +39,10 @@ Public Class ChannelTests
                    window.btnChangRange.PerformClick()
                    window.ChannelData.ClearSelection()
                    window.ChannelData.Rows(20).Selected = True
+                   Dim counts() As Integer = Nothing
                    Answer(Sub(dialog)
                               Dim range As dlgRange = DirectCast(dialog, dlgRange)
+                              counts = {range.cbHP.Items.Count, range.cbLP.Items.Count, range.cbGain.Items.Count}
                               range.rbSelected.Checked = True
                               range.CheckBox1.Checked = True
                               range.ckEnable.Checked = True
@@ -52,6 +54,7 @@ Public Class ChannelTests
                           End Sub)
                    window.btnChangRange.PerformClick()
 
+                   Assert.Equal({8, 8, 8}, counts)
                    Dim box() As Byte = cable.Instrument.Live(0)
                    Assert.Equal({2 << 1, 3 << 3 Or 5}, {box(2 * 2), box(2 * 2 + 1)})
                    For channel As Integer = 3 To 6
@@ -126,10 +129,13 @@ Public Class ChannelTests
     End Sub
 
     <Fact>
-    Public Sub UsbRefreshCyclesTheCableAndListsAgain()
+    Public Sub UsbRefreshCyclesTheCableListsAgainAndDisconnects()
         Ui.Run(Sub()
                    Dim cable As SimulatedCable = Model4000Cable()
                    Dim window As Main = Connect(cable)
+                   Dim fileName As String = FileTests.NewFileName()
+                   AnswerFile(fileName)
+                   window.SaveAsToolStripMenuItem.PerformClick()
                    cable.Eeprom.SerialNumber = "PN400002"
                    SimulatedCable.Attached.Add(New SimulatedCable("Model 4000 MultiRecord", "PN400003"))
                    window.mnuUSBRefresh.PerformClick()
@@ -137,6 +143,9 @@ Public Class ChannelTests
                    Assert.Equal({"PN400002", "PN400003"}, window.cbInstruments.Items.Cast(Of String)())
                    Assert.Equal(0, window.ChannelData.Rows.Count)
                    Assert.False(Main.myFTDI.IsOpen)
+                   AnswerFile(fileName)
+                   window.OpenToolStripMenuItem.PerformClick()
+                   Assert.Empty(Messages)
                End Sub)
     End Sub
 End Class

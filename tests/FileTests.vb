@@ -9,7 +9,7 @@ Public Class FileTests
         Return String.Join(vbTab, fields)
     End Function
 
-    Private Shared Function NewFileName() As String
+    Friend Shared Function NewFileName() As String
         Return Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString() & ".am2")
     End Function
 
@@ -25,9 +25,12 @@ Public Class FileTests
     Private Shared ReadOnly Header As String = Tabbed("Channel", "Enable", "HighPass", "Notch", "LowPass", "Gain")
 
     <Fact>
-    Public Sub SaveAsThenSaveWriteTheSettings()
+    Public Sub SaveAsAfterACancelledOpenThenSaveWriteTheSettings()
         Ui.Run(Sub()
                    Dim window As Main = Connect(Model4000Cable())
+                   Answer(Sub(dialog) dialog.Controls.OfType(Of Button)().First(Function(b) b.Text = "Cancel").PerformClick())
+                   window.OpenToolStripMenuItem.PerformClick()
+                   Assert.True(window.Panel1.Enabled)
                    Dim fileName As String = NewFileName()
                    AnswerFile(fileName)
                    window.SaveAsToolStripMenuItem.PerformClick()
