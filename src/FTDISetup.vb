@@ -14,9 +14,14 @@ Public Class FTDISetup
         Main.myEEinfo.Description = txtDescr.Text
         Main.myEEinfo.Manufacturer = txtManufact.Text
         Dim myProd As UInt16
-        ' Parses hex, so "DA6A" becomes 55914. Empty or non-hex text throws FormatException, and
-        ' values above FFFF throw OverflowException, before the Try.
-        myProd = Convert.ToUInt16(txtProdID.Text, 16)
+        ' Parses hex, so "DA6A" becomes 55914. Empty or non-hex text, or a value above FFFF, writes
+        ' nothing and leaves the window open to correct it.
+        Try
+            myProd = Convert.ToUInt16(txtProdID.Text, 16)
+        Catch ex As Exception
+            MsgBox("Product ID must be hex, 0 to FFFF")
+            Exit Sub
+        End Try
         Main.myEEinfo.ProductID = myProd
         Main.myEEinfo.SerialNumber = txtFsn.Text
         Try
@@ -24,9 +29,9 @@ Public Class FTDISetup
 
         Catch ex As FTD2XX_NET.FTDI.FT_EXCEPTION
             MsgBox("Exception thrown when calling write eeprom")
+            Main.ftStatus = FTD2XX_NET.FTDI.FT_STATUS.FT_OTHER_ERROR
         End Try
 
-        ' ftStatus is only assigned when the write returns without throwing.
         If (Main.ftStatus <> FTD2XX_NET.FTDI.FT_STATUS.FT_OK) Then
             MsgBox("frailed to wrte device eeprom")
         End If

@@ -72,7 +72,7 @@ Public Class Main
     End Sub
     Private Sub SaveAsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SaveAsToolStripMenuItem.Click
         Dim SaveFileDialog1 As New SaveFileDialog
-        SaveFileDialog1.InitialDirectory = lastFile
+        SaveFileDialog1.InitialDirectory = lastPath
         SaveFileDialog1.Filter = "DRADEREX files(*.am2)|*.am2|Text Files (*.txt)|*.txt|All Files (*.*)|*.*"
         If SaveFileDialog1.ShowDialog(Me) = DialogResult.OK Then
             Dim strFileName As String = SaveFileDialog1.FileName
@@ -93,28 +93,28 @@ Public Class Main
     Private Sub writefile(ByVal FileName As String)
         Dim outstring As String
         outstring = "Channel" + ControlChars.Tab + "Enable" + ControlChars.Tab + "HighPass" + ControlChars.Tab + "Notch" + ControlChars.Tab + "LowPass" + ControlChars.Tab + "Gain"
-        Dim straem As New StreamWriter(FileName, False)
-        straem.WriteLine(outstring)
+        Using straem As New StreamWriter(FileName, False)
+            straem.WriteLine(outstring)
 
-        ' Writes numBoxes*32 channels, so myAmp.chan must hold at least that many.
-        For i As Integer = 0 To (myAmp.glob.numBoxes * 32) - 1
-            ProgressBar.Value = i * 100 / (myAmp.glob.numBoxes * 32)
-            straem.Write((i + 1).ToString)
-            straem.Write(ControlChars.Tab)
-            straem.Write(myAmp.chan(i).Off.ToString)
-            straem.Write(ControlChars.Tab)
-            straem.Write(myAmp.chan(i).HighPass.ToString)
-            straem.Write(ControlChars.Tab)
-            straem.Write(myAmp.chan(i).Notch.ToString)
-            straem.Write(ControlChars.Tab)
-            straem.Write(myAmp.chan(i).LowPass.ToString)
-            straem.Write(ControlChars.Tab)
-            straem.Write(myAmp.chan(i).Gain.ToString)
+            ' Writes numBoxes*32 channels, so myAmp.chan must hold at least that many.
+            For i As Integer = 0 To (myAmp.glob.numBoxes * 32) - 1
+                ProgressBar.Value = i * 100 / (myAmp.glob.numBoxes * 32)
+                straem.Write((i + 1).ToString)
+                straem.Write(ControlChars.Tab)
+                straem.Write(myAmp.chan(i).Off.ToString)
+                straem.Write(ControlChars.Tab)
+                straem.Write(myAmp.chan(i).HighPass.ToString)
+                straem.Write(ControlChars.Tab)
+                straem.Write(myAmp.chan(i).Notch.ToString)
+                straem.Write(ControlChars.Tab)
+                straem.Write(myAmp.chan(i).LowPass.ToString)
+                straem.Write(ControlChars.Tab)
+                straem.Write(myAmp.chan(i).Gain.ToString)
+                straem.Write(ControlChars.CrLf)
+            Next
+            straem.Write("Line:" + ControlChars.Tab + myAmp.glob.lineFrequency.ToString + ControlChars.Tab + "Bus:" + ControlChars.Tab + myAmp.glob.referenceSource.ToString + ControlChars.Tab + "CalSig:" + ControlChars.Tab + myAmp.glob.CalOn.ToString + ControlChars.Tab + "CalGain:" + ControlChars.Tab + myAmp.glob.CalGain.ToString)
             straem.Write(ControlChars.CrLf)
-        Next
-        straem.Write("Line:" + ControlChars.Tab + myAmp.glob.lineFrequency.ToString + ControlChars.Tab + "Bus:" + ControlChars.Tab + myAmp.glob.referenceSource.ToString + ControlChars.Tab + "CalSig:" + ControlChars.Tab + myAmp.glob.CalOn.ToString + ControlChars.Tab + "CalGain:" + ControlChars.Tab + myAmp.glob.CalGain.ToString)
-        straem.Write(ControlChars.CrLf)
-        straem.Close()
+        End Using
     End Sub
     Private Sub OpenToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OpenToolStripMenuItem.Click
 
@@ -418,6 +418,7 @@ Public Class Main
                     isOK = True
                 Else
                     isOK = False
+                    Exit For
                 End If
             Next
             If isOK Then isOK = DRADEREX_MSG_ReadFlashArray(8)
@@ -1260,7 +1261,7 @@ Public Class Main
         ElseIf bytes = 4 Then
             If number < 16 Then
                 tc = "000" & tc
-            ElseIf number = 256 Then
+            ElseIf number < 256 Then
                 tc = "00" & tc
             ElseIf number < 4096 Then
                 tc = "0" & tc
@@ -1370,6 +1371,7 @@ Public Class Main
     ''' </summary>
     Private Sub mnuSetupParams_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuSetupParams.Click
         Dim ex As FT_EXCEPTION
+        Dim retries As Integer = 0
         If dlgSetup.ShowDialog() = DialogResult.OK Then
             myEEinfo.SerialNumber = dlgSetup.txtFsn.Text
             DRADEREX_MSG_WriteInstrumentName(dlgSetup.txtInstrName.Text)
@@ -1379,6 +1381,7 @@ Public Class Main
                 ftStatus = myFTDI.WriteFT232BEEPROM(myEEinfo)
             Catch ex
                 MsgBox("Exception thrown when calling write eeprom")
+                ftStatus = FT_STATUS.FT_OTHER_ERROR
             End Try
             If (ftStatus <> FTD2XX_NET.FTDI.FT_STATUS.FT_OK) Then
                 MsgBox("frailed to wrte device eeprom")
@@ -1394,11 +1397,14 @@ Public Class Main
             ChannelData.Enabled = False
             groupRef.Visible = False
             groupLine.Visible = False
-            ' No retry limit: polls every 500 ms until the device opens at its old location.
+            ' Up to three tries at 500 ms each for the device to open at its old location; if all
+            ' fail, no instrument is chosen before the list is rebuilt.
             Do
                 ftStatus = myFTDI.OpenByLocation(myDevList(activeDevice).LocId)
                 Thread.Sleep(500)
-            Loop While ftStatus <> FT_STATUS.FT_OK
+                retries += 1
+            Loop While (ftStatus <> FT_STATUS.FT_OK) And (retries < 3)
+            If (ftStatus <> FT_STATUS.FT_OK) Then activeDevice = -1
 
             myFTDI.Close()
             Try

@@ -79,12 +79,12 @@ Public Class dlgRange
     End Sub
 
     ''' <summary>
-    ''' Keeps Start at or below Stop by nudging Stop one past Start. Stop 5 with Start raised to 7
-    ''' becomes 8, which leaves the other handler nothing to undo.
+    ''' Keeps Start at or below Stop by nudging Stop one past Start, but not past the last channel.
+    ''' Stop 5 with Start raised to 7 becomes 8, which leaves the other handler nothing to undo.
     ''' </summary>
     Private Sub nStart_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles nStart.ValueChanged
         If nEnd.Value < nStart.Value Then
-            nEnd.Value = nStart.Value + 1
+            nEnd.Value = Math.Min(nStart.Value + 1, nEnd.Maximum)
         End If
     End Sub
 

@@ -27,8 +27,11 @@ Public Class ChannelTests
         Ui.Run(Sub()
                    Dim cable As SimulatedCable = Model4000Cable()
                    Dim window As Main = Connect(cable)
+                   Dim stopAtLast As Decimal
                    Answer(Sub(dialog)
                               Dim range As dlgRange = DirectCast(dialog, dlgRange)
+                              range.nStart.Value = 31
+                              stopAtLast = range.nEnd.Value
                               range.nStart.Value = 3
                               range.nEnd.Value = 6
                               range.cngEnable.Checked = True
@@ -54,6 +57,7 @@ Public Class ChannelTests
                           End Sub)
                    window.btnChangRange.PerformClick()
 
+                   Assert.Equal(31D, stopAtLast)
                    Assert.Equal({8, 8, 8}, counts)
                    Dim box() As Byte = cable.Instrument.Live(0)
                    Assert.Equal({2 << 1, 3 << 3 Or 5}, {box(2 * 2), box(2 * 2 + 1)})

@@ -15,6 +15,12 @@ Public Class SetupTests
                              Assert.True(setup.Visible And Not window.Enabled)
                              Assert.Equal({"Description: DLP-USB232M", "Ser Num: FT000001", "Product ID: 6001"},
                                           {setup.lbDescr.Text, setup.lbSerNum.Text, setup.lbProd.Text})
+                             setup.txtProdID.Text = ""
+                             setup.btnEEProm.PerformClick()
+                             Assert.True(setup.Visible And Not window.Enabled)
+                             Assert.Equal({"Product ID must be hex, 0 to FFFF"}, Messages)
+                             Assert.Equal("DLP-USB232M", blank.Eeprom.Description)
+                             setup.txtProdID.Text = "DA6A"
                              setup.txtFsn.Text = "PN400777"
                              setup.btnEEProm.PerformClick()
                              Assert.True(window.Enabled And TakesInput(window))
@@ -70,6 +76,17 @@ Public Class SetupTests
                    Assert.Equal({"Lab Amp 2", "PN400900"}, {cable.Instrument.InstrumentName, cable.Instrument.SerialNumber})
                    Assert.Equal({"PN400900", "PN400900"}, {cable.Eeprom.SerialNumber, cable.SerialNumber})
                    Assert.Equal({"PN400900"}, window.cbInstruments.Items.Cast(Of String)())
+
+                   ' The cable does not come back at its location after the next setup.
+                   window.cbInstruments.SelectedIndex = 0
+                   SimulatedCable.Attached.Remove(cable)
+                   Answer(Sub(dialog) DirectCast(dialog, dlgSetup).OK_Button.PerformClick())
+                   Using comesBackLate As New Threading.Timer(Sub(state) SimulatedCable.Attached.Add(cable), Nothing, 5000, Threading.Timeout.Infinite)
+                       window.mnuSetupParams.PerformClick()
+                   End Using
+                   Assert.Empty(window.cbInstruments.Items)
+                   window.mnuUSBRefresh.PerformClick()
+                   Assert.Empty(Messages)
                End Sub)
     End Sub
 End Class

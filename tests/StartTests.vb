@@ -49,6 +49,20 @@ Public Class StartTests
     End Sub
 
     <Fact>
+    Public Sub ConnectStopsAtABoxThatFailsToLoad()
+        Ui.Run(Sub()
+                   Dim cable As SimulatedCable = Model4000Cable()
+                   cable.Instrument.NumBoxes = 2
+                   cable.Instrument.Flash(0) = Nothing
+                   Dim window As Main = Connect(cable)
+
+                   Assert.False(Main.connected)
+                   Assert.Equal({"error loading data"}, Messages)
+                   Assert.Equal(0, window.ChannelData.Rows.Count)
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub AboutShowsFirmwareAndName()
         Ui.Run(Sub()
                    Dim window As Main = Connect(Model4000Cable())

@@ -8,7 +8,7 @@ Imports System.Threading
 ''' <summary>
 ''' Runs the program on one UI thread, since My.Forms keeps its default instances per thread, and
 ''' answers the modal windows it opens: each message box is read into Messages and closed, each other
-''' modal window gets the next queued answer.
+''' modal window gets the next queued answer, and is closed if that answer fails.
 ''' </summary>
 Friend Module Ui
     Friend ReadOnly Messages As New List(Of String)
@@ -84,7 +84,13 @@ Friend Module Ui
                 f.Close()
             ElseIf answers.Count > 0 Then
                 answered.Add(f)
-                answers.Dequeue()(f)
+                Try
+                    answers.Dequeue()(f)
+                Catch ex As Exception
+                    errors.Add(ex)
+                    answered.Remove(f)
+                    f.Close()
+                End Try
             End If
         Next
     End Sub

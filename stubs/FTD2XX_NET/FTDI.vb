@@ -10,6 +10,7 @@ Public Class FTDI
         FT_DEVICE_NOT_FOUND
         FT_DEVICE_NOT_OPENED
         FT_INSUFFICIENT_RESOURCES
+        FT_OTHER_ERROR
     End Enum
 
     Public Enum FT_DEVICE

@@ -19,7 +19,7 @@ Public Class Model4000
     ''' <summary>
     ''' Boxes 0-7: 32 channels of two bytes. First byte bit 0 Off, bits 1-3 HighPass, bit 4 line frequency,
     ''' bit 5 Notch; second byte bits 0-2 LowPass, bits 3-5 Gain. Box 8: one byte of globals, bit 3 the
-    ''' reference, bit 2 calibration on, bits 0-1 calibration size.
+    ''' reference, bit 2 calibration on, bits 0-1 calibration size. A box set to Nothing fails to load.
     ''' </summary>
     Public ReadOnly Flash(8)() As Byte
     ''' <summary>
@@ -64,6 +64,7 @@ Public Class Model4000
                 reply(2) = If(ChainedByDB25, CByte(206), HardwareConfig(2))
                 Return reply
             Case &HB2
+                If Flash(message(1)) Is Nothing Then Exit Select
                 loaded = CType(Flash(message(1)).Clone(), Byte())
                 Return Answer(cmd, 194)
             Case &HB1
