@@ -23,7 +23,7 @@ Partial Public NotInheritable Class AboutBox1
         LabelInstrumentName.Text = Main.myAmp.glob.instrumentName
 
     End Sub
-    Private Sub OKButton_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OKButton.Click
+    Private Sub OKButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OKButton.Click
         Me.Close()
     End Sub
 End Class

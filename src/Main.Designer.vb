@@ -84,7 +84,7 @@ Partial Class Main
         Me.cbCalSize = New System.Windows.Forms.ComboBox()
         Me.rbCalOFF = New System.Windows.Forms.RadioButton()
         Me.rbCalON = New System.Windows.Forms.RadioButton()
-        Me.btnChangRange = New System.Windows.Forms.Button()
+        Me.btnChangeRange = New System.Windows.Forms.Button()
         Me.Label1 = New System.Windows.Forms.Label()
         Me.Label2 = New System.Windows.Forms.Label()
         Me.cbInstruments = New System.Windows.Forms.ComboBox()
@@ -490,7 +490,7 @@ Partial Class Main
         Me.Panel1.Controls.Add(Me.groupLine)
         Me.Panel1.Controls.Add(Me.groupRef)
         Me.Panel1.Controls.Add(Me.groupCalsig)
-        Me.Panel1.Controls.Add(Me.btnChangRange)
+        Me.Panel1.Controls.Add(Me.btnChangeRange)
         Me.Panel1.Controls.Add(Me.Label1)
         Me.Panel1.Controls.Add(Me.Label2)
         Me.Panel1.Controls.Add(Me.cbInstruments)
@@ -622,15 +622,15 @@ Partial Class Main
         Me.rbCalON.Text = "On"
         Me.rbCalON.UseVisualStyleBackColor = True
         '
-        'btnChangRange
+        'btnChangeRange
         '
-        Me.btnChangRange.Location = New System.Drawing.Point(15, 68)
-        Me.btnChangRange.Name = "btnChangRange"
-        Me.btnChangRange.Size = New System.Drawing.Size(92, 23)
-        Me.btnChangRange.TabIndex = 5
-        Me.btnChangRange.Text = "ChangeRange"
-        Me.btnChangRange.UseVisualStyleBackColor = True
-        Me.btnChangRange.Visible = False
+        Me.btnChangeRange.Location = New System.Drawing.Point(15, 68)
+        Me.btnChangeRange.Name = "btnChangeRange"
+        Me.btnChangeRange.Size = New System.Drawing.Size(92, 23)
+        Me.btnChangeRange.TabIndex = 5
+        Me.btnChangeRange.Text = "ChangeRange"
+        Me.btnChangeRange.UseVisualStyleBackColor = True
+        Me.btnChangeRange.Visible = False
         '
         'Label1
         '
@@ -731,7 +731,7 @@ Partial Class Main
     Friend WithEvents ProgressLabel As System.Windows.Forms.ToolStripStatusLabel
     Friend WithEvents ToolStripStatusLabel1 As System.Windows.Forms.ToolStripStatusLabel
     Friend WithEvents ChannelData As System.Windows.Forms.DataGridView
-    Friend WithEvents btnChangRange As System.Windows.Forms.Button
+    Friend WithEvents btnChangeRange As System.Windows.Forms.Button
     Friend WithEvents groupCalsig As System.Windows.Forms.GroupBox
     Friend WithEvents cbCalSize As System.Windows.Forms.ComboBox
     Friend WithEvents rbCalOFF As System.Windows.Forms.RadioButton

@@ -93,27 +93,27 @@ Public Class Main
     Private Sub writefile(ByVal FileName As String)
         Dim outstring As String
         outstring = "Channel" + ControlChars.Tab + "Enable" + ControlChars.Tab + "HighPass" + ControlChars.Tab + "Notch" + ControlChars.Tab + "LowPass" + ControlChars.Tab + "Gain"
-        Using straem As New StreamWriter(FileName, False)
-            straem.WriteLine(outstring)
+        Using stream As New StreamWriter(FileName, False)
+            stream.WriteLine(outstring)
 
             ' Writes numBoxes*32 channels, so myAmp.chan must hold at least that many.
             For i As Integer = 0 To (myAmp.glob.numBoxes * 32) - 1
                 ProgressBar.Value = i * 100 / (myAmp.glob.numBoxes * 32)
-                straem.Write((i + 1).ToString)
-                straem.Write(ControlChars.Tab)
-                straem.Write(myAmp.chan(i).Off.ToString)
-                straem.Write(ControlChars.Tab)
-                straem.Write(myAmp.chan(i).HighPass.ToString)
-                straem.Write(ControlChars.Tab)
-                straem.Write(myAmp.chan(i).Notch.ToString)
-                straem.Write(ControlChars.Tab)
-                straem.Write(myAmp.chan(i).LowPass.ToString)
-                straem.Write(ControlChars.Tab)
-                straem.Write(myAmp.chan(i).Gain.ToString)
-                straem.Write(ControlChars.CrLf)
+                stream.Write((i + 1).ToString)
+                stream.Write(ControlChars.Tab)
+                stream.Write(myAmp.chan(i).Off.ToString)
+                stream.Write(ControlChars.Tab)
+                stream.Write(myAmp.chan(i).HighPass.ToString)
+                stream.Write(ControlChars.Tab)
+                stream.Write(myAmp.chan(i).Notch.ToString)
+                stream.Write(ControlChars.Tab)
+                stream.Write(myAmp.chan(i).LowPass.ToString)
+                stream.Write(ControlChars.Tab)
+                stream.Write(myAmp.chan(i).Gain.ToString)
+                stream.Write(ControlChars.CrLf)
             Next
-            straem.Write("Line:" + ControlChars.Tab + myAmp.glob.lineFrequency.ToString + ControlChars.Tab + "Bus:" + ControlChars.Tab + myAmp.glob.referenceSource.ToString + ControlChars.Tab + "CalSig:" + ControlChars.Tab + myAmp.glob.CalOn.ToString + ControlChars.Tab + "CalGain:" + ControlChars.Tab + myAmp.glob.CalGain.ToString)
-            straem.Write(ControlChars.CrLf)
+            stream.Write("Line:" + ControlChars.Tab + myAmp.glob.lineFrequency.ToString + ControlChars.Tab + "Bus:" + ControlChars.Tab + myAmp.glob.referenceSource.ToString + ControlChars.Tab + "CalSig:" + ControlChars.Tab + myAmp.glob.CalOn.ToString + ControlChars.Tab + "CalGain:" + ControlChars.Tab + myAmp.glob.CalGain.ToString)
+            stream.Write(ControlChars.CrLf)
         End Using
     End Sub
     Private Sub OpenToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OpenToolStripMenuItem.Click
@@ -122,7 +122,7 @@ Public Class Main
         ' Create a new instance of the OpenFileDialog with the specifi
         Dim fd As New OpenFileDialog()
         Dim buf As String = ""
-        Dim currBox As Integer
+        Dim rowIndex As Integer
         Dim mystr() As String = New String(8) {}
         Dim readHead As String = "Chan" + ControlChars.Tab + "Enable" + ControlChars.Tab + "HighPas" + ControlChars.Tab + "Notch" + ControlChars.Tab + "LowPass" + ControlChars.Tab + "Gain"
         Try
@@ -163,29 +163,29 @@ Public Class Main
                                 ' Every line that is not the "Line:" trailer is a channel row;
                                 ' file line n goes to index n-1.
                                 If (String.Compare(mystr(0), "Line:") <> 0) Then
-                                    currBox = (line - 1)
+                                    rowIndex = (line - 1)
                                     ChannelData.Rows.Add()
-                                    ChannelData.Rows(currBox).Cells(0).Value = currBox + 1
+                                    ChannelData.Rows(rowIndex).Cells(0).Value = rowIndex + 1
                                     ' checkByte returns 0 after showing its message, so a bad
                                     ' field loads as 0 and reading continues.
-                                    myAmp.chan(currBox).ch = checkByte(0, currBox, mystr(0))
-                                    myAmp.chan(currBox).Off = checkByte(1, currBox, mystr(1))
+                                    myAmp.chan(rowIndex).ch = checkByte(0, rowIndex, mystr(0))
+                                    myAmp.chan(rowIndex).Off = checkByte(1, rowIndex, mystr(1))
                                     ' The grid shows Enable as the inverse of Off.
-                                    ChannelData.Rows(currBox).Cells(1).Value = Not CBool(myAmp.chan(currBox).Off)
-                                    myAmp.chan(currBox).HighPass = checkByte(2, currBox, mystr(2))
-                                    Dim itemx As DataGridViewComboBoxCell = DirectCast(ChannelData.Rows(currBox).Cells(2), DataGridViewComboBoxCell)
+                                    ChannelData.Rows(rowIndex).Cells(1).Value = Not CBool(myAmp.chan(rowIndex).Off)
+                                    myAmp.chan(rowIndex).HighPass = checkByte(2, rowIndex, mystr(2))
+                                    Dim itemx As DataGridViewComboBoxCell = DirectCast(ChannelData.Rows(rowIndex).Cells(2), DataGridViewComboBoxCell)
                                     Dim cbcx As DataGridViewComboBoxColumn = DirectCast(ChannelData.Columns(2), DataGridViewComboBoxColumn)
-                                    itemx.Value = cbcx.Items(CInt(myAmp.chan(currBox).HighPass))
-                                    myAmp.chan(currBox).Notch = checkByte(3, currBox, mystr(3))
-                                    ChannelData.Rows(currBox).Cells(3).Value = CBool(myAmp.chan(currBox).Notch)
-                                    myAmp.chan(currBox).LowPass = checkByte(4, currBox, mystr(4))
-                                    itemx = DirectCast(ChannelData.Rows(currBox).Cells(4), DataGridViewComboBoxCell)
+                                    itemx.Value = cbcx.Items(CInt(myAmp.chan(rowIndex).HighPass))
+                                    myAmp.chan(rowIndex).Notch = checkByte(3, rowIndex, mystr(3))
+                                    ChannelData.Rows(rowIndex).Cells(3).Value = CBool(myAmp.chan(rowIndex).Notch)
+                                    myAmp.chan(rowIndex).LowPass = checkByte(4, rowIndex, mystr(4))
+                                    itemx = DirectCast(ChannelData.Rows(rowIndex).Cells(4), DataGridViewComboBoxCell)
                                     cbcx = DirectCast(ChannelData.Columns(4), DataGridViewComboBoxColumn)
-                                    itemx.Value = cbcx.Items(CInt(myAmp.chan(currBox).LowPass))
-                                    myAmp.chan(currBox).Gain = checkByte(5, currBox, mystr(5))
-                                    itemx = DirectCast(ChannelData.Rows(currBox).Cells(5), DataGridViewComboBoxCell)
+                                    itemx.Value = cbcx.Items(CInt(myAmp.chan(rowIndex).LowPass))
+                                    myAmp.chan(rowIndex).Gain = checkByte(5, rowIndex, mystr(5))
+                                    itemx = DirectCast(ChannelData.Rows(rowIndex).Cells(5), DataGridViewComboBoxCell)
                                     cbcx = DirectCast(ChannelData.Columns(5), DataGridViewComboBoxColumn)
-                                    itemx.Value = cbcx.Items(CInt(myAmp.chan(currBox).Gain))
+                                    itemx.Value = cbcx.Items(CInt(myAmp.chan(rowIndex).Gain))
                                 Else
                                     ' Trailer fields alternate label and value, so the values sit
                                     ' at 1, 3, 5 and 7. Non-numeric text throws here and ends the
@@ -293,7 +293,7 @@ Public Class Main
     ''' Runs once the window is shown, not on Load: under Mono a main window that Get_Devices disables
     ''' during Load takes no more mouse input once FTDISetup enables it again.
     ''' </summary>
-    Friend Sub Main_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Shown
+    Friend Sub Main_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Shown
         frmMain = Me
         Try
             Get_Devices()
@@ -444,7 +444,7 @@ Public Class Main
                 groupCalsig.Visible = False
                 groupRef.Visible = True
                 groupLine.Visible = True
-                btnChangRange.Visible = True
+                btnChangeRange.Visible = True
                 mnuSaveToFlash.Enabled = True
                 SaveAsToolStripMenuItem.Enabled = True
                 connected = True
@@ -576,22 +576,21 @@ Public Class Main
     ''' </summary>
     Public Function DRADEREX_MSG_ReadFlashArray(ByVal box As Byte) As Boolean
         Dim sendBytes As Byte() = New Byte(3) {}
-        Dim getBytes As Byte() = New Byte(514) {}
         Dim itemx As DataGridViewComboBoxCell
         Dim cbcx As DataGridViewComboBoxColumn
         Dim tempCHnum As Integer
         sendBytes(0) = &HB1
         sendBytes(1) = box
         sendBytes(2) = &H7F
-        Dim getByte As Byte() = New Byte(((myAmp.glob.numBoxes * 32 * 2) + 2)) {}
+        Dim getBytes As Byte() = New Byte(((myAmp.glob.numBoxes * 32 * 2) + 2)) {}
         If DRADEREX_MSG_LoadFlashArray(box) Then
-            If DRADEREX_SendReceive(sendBytes, getByte, 1000) Then
+            If DRADEREX_SendReceive(sendBytes, getBytes, 1000) Then
                 ' Rows are appended, so grid row box*32+i lines up with myAmp.chan only when the
                 ' grid starts empty and boxes are read in order from 0.
                 If box < 8 Then
                     ' Line frequency comes from bit 4 of the first channel's first byte.
                     ' SaveFlashBlock writes the same flag into every channel.
-                    myAmp.glob.lineFrequency = BinByte2num(getByte(3), 4, 1)
+                    myAmp.glob.lineFrequency = BinByte2num(getBytes(3), 4, 1)
 
                     For i As Integer = 0 To 32 - 1
                         tempCHnum = (box * 32) + i
@@ -600,30 +599,30 @@ Public Class Main
                         ChannelData.Rows.Add()
                         ChannelData.Rows(tempCHnum).Cells(0).Value = tempCHnum + 1
                         myAmp.chan(tempCHnum).ch = tempCHnum + 1
-                        myAmp.chan(tempCHnum).Off = BinByte2num(getByte(i * 2 + 3), 0, 1)
+                        myAmp.chan(tempCHnum).Off = BinByte2num(getBytes(i * 2 + 3), 0, 1)
                         ChannelData.Rows(tempCHnum).Cells(1).Value = Not CBool(myAmp.chan(tempCHnum).Off)
-                        myAmp.chan(tempCHnum).HighPass = BinByte2num(getByte(i * 2 + 3), 1, 3)
+                        myAmp.chan(tempCHnum).HighPass = BinByte2num(getBytes(i * 2 + 3), 1, 3)
                         itemx = DirectCast(ChannelData.Rows(tempCHnum).Cells(2), DataGridViewComboBoxCell)
                         cbcx = DirectCast(ChannelData.Columns(2), DataGridViewComboBoxColumn)
                         itemx.Value = cbcx.Items(CInt(myAmp.chan(tempCHnum).HighPass))
-                        myAmp.chan(tempCHnum).Notch = BinByte2num(getByte(i * 2 + 3), 5, 1)
+                        myAmp.chan(tempCHnum).Notch = BinByte2num(getBytes(i * 2 + 3), 5, 1)
                         ChannelData.Rows(tempCHnum).Cells(3).Value = CBool(myAmp.chan(tempCHnum).Notch)
                         ' Second byte: bits 0-2 low-pass, bits 3-5 gain. Both are indices into the
                         ' eight combo items.
-                        myAmp.chan(tempCHnum).LowPass = BinByte2num(getByte((i * 2 + 4)), 0, 3)
+                        myAmp.chan(tempCHnum).LowPass = BinByte2num(getBytes((i * 2 + 4)), 0, 3)
                         itemx = DirectCast(ChannelData.Rows(tempCHnum).Cells(4), DataGridViewComboBoxCell)
                         cbcx = DirectCast(ChannelData.Columns(4), DataGridViewComboBoxColumn)
                         itemx.Value = cbcx.Items(CInt(myAmp.chan(tempCHnum).LowPass))
-                        myAmp.chan(tempCHnum).Gain = BinByte2num(getByte((i * 2 + 4)), 3, 3)
+                        myAmp.chan(tempCHnum).Gain = BinByte2num(getBytes((i * 2 + 4)), 3, 3)
                         itemx = DirectCast(ChannelData.Rows(tempCHnum).Cells(5), DataGridViewComboBoxCell)
                         cbcx = DirectCast(ChannelData.Columns(5), DataGridViewComboBoxColumn)
                         itemx.Value = cbcx.Items(CInt(myAmp.chan(tempCHnum).Gain))
                     Next
                     Return True
                 Else
-                    myAmp.glob.referenceSource = BinByte2num(getByte(3), 3, 1)
-                    myAmp.glob.CalOn = BinByte2num(getByte(3), 2, 1)
-                    myAmp.glob.CalGain = BinByte2num(getByte(3), 0, 2)
+                    myAmp.glob.referenceSource = BinByte2num(getBytes(3), 3, 1)
+                    myAmp.glob.CalOn = BinByte2num(getBytes(3), 2, 1)
+                    myAmp.glob.CalGain = BinByte2num(getBytes(3), 0, 2)
                     Return True
                 End If
             Else : Return False
@@ -813,10 +812,10 @@ Public Class Main
     ''' <summary>
     ''' Same frame as WriteInstrumentName with its own command byte; success on reply 175.
     ''' </summary>
-    Private Function DRADEREX_MSG_WriteSerialNumber(ByVal myname As String) As Boolean
+    Private Function DRADEREX_MSG_WriteSerialNumber(ByVal serial As String) As Boolean
         Dim sendBytes As Byte() = New Byte(19) {}
         Dim getBytes As Byte() = New Byte(19) {}
-        Dim intbytes As Byte() = Encoding.ASCII.GetBytes(myname)
+        Dim intbytes As Byte() = Encoding.ASCII.GetBytes(serial)
         ReDim sendBytes(UBound(intbytes) + 3)
         sendBytes(0) = &HAE
         Array.Copy(intbytes, 0, sendBytes, 1, UBound(sendBytes) - 2)
@@ -838,7 +837,7 @@ Public Class Main
     ''' Uses the same command byte as a channel write. Bytes 1, 2 and 5 to 9 stay zero; only the
     ''' calibration on flag and size go out as ASCII digits. Success only when reply byte 2 is 198.
     ''' </summary>
-    Private Function DRADEREX_MSG_WrietCAlValues() As Boolean
+    Private Function DRADEREX_MSG_WriteCalValues() As Boolean
         Dim sendBytes(10) As Byte
         Dim getBytes(10) As Byte
         sendBytes(0) = &HB5
@@ -1057,7 +1056,7 @@ Public Class Main
             DRADEREX_MSG_WriteChannelValues(rowIndex)
         End If
     End Sub
-    Private Sub changeRange_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnChangRange.Click
+    Private Sub changeRange_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnChangeRange.Click
         If dlgRange.ShowDialog() = DialogResult.OK Then
             If dlgRange.rbSelected.Checked Then
                 For Each row As DataGridViewRow In ChannelData.SelectedRows
@@ -1355,12 +1354,12 @@ Public Class Main
         Else
             myAmp.glob.CalOn = 1
         End If
-        If connected Then DRADEREX_MSG_WrietCAlValues()
+        If connected Then DRADEREX_MSG_WriteCalValues()
     End Sub
 
     Private Sub cbCalSize_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbCalSize.SelectedIndexChanged
         myAmp.glob.CalGain = CByte(cbCalSize.SelectedIndex)
-        If connected Then DRADEREX_MSG_WrietCAlValues()
+        If connected Then DRADEREX_MSG_WriteCalValues()
     End Sub
 
 #End Region

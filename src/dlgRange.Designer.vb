@@ -31,7 +31,7 @@ Partial Class dlgRange
         Me.ckNotch = New System.Windows.Forms.CheckBox()
         Me.cbLP = New System.Windows.Forms.ComboBox()
         Me.cbGain = New System.Windows.Forms.ComboBox()
-        Me.CheckBox1 = New System.Windows.Forms.CheckBox()
+        Me.cngAll = New System.Windows.Forms.CheckBox()
         Me.Label2 = New System.Windows.Forms.Label()
         Me.cngEnable = New System.Windows.Forms.CheckBox()
         Me.cngHP = New System.Windows.Forms.CheckBox()
@@ -138,16 +138,16 @@ Partial Class dlgRange
         Me.cbGain.Size = New System.Drawing.Size(59, 21)
         Me.cbGain.TabIndex = 6
         '
-        'CheckBox1
+        'cngAll
         '
-        Me.CheckBox1.AutoSize = True
-        Me.CheckBox1.CheckAlign = System.Drawing.ContentAlignment.BottomCenter
-        Me.CheckBox1.Location = New System.Drawing.Point(3, 9)
-        Me.CheckBox1.Name = "CheckBox1"
-        Me.CheckBox1.Size = New System.Drawing.Size(53, 31)
-        Me.CheckBox1.TabIndex = 7
-        Me.CheckBox1.Text = " All Items"
-        Me.CheckBox1.UseVisualStyleBackColor = True
+        Me.cngAll.AutoSize = True
+        Me.cngAll.CheckAlign = System.Drawing.ContentAlignment.BottomCenter
+        Me.cngAll.Location = New System.Drawing.Point(3, 9)
+        Me.cngAll.Name = "cngAll"
+        Me.cngAll.Size = New System.Drawing.Size(53, 31)
+        Me.cngAll.TabIndex = 7
+        Me.cngAll.Text = " All Items"
+        Me.cngAll.UseVisualStyleBackColor = True
         '
         'Label2
         '
@@ -211,7 +211,7 @@ Partial Class dlgRange
         Me.Panel1.Controls.Add(Me.cngNotch)
         Me.Panel1.Controls.Add(Me.cngHP)
         Me.Panel1.Controls.Add(Me.cngEnable)
-        Me.Panel1.Controls.Add(Me.CheckBox1)
+        Me.Panel1.Controls.Add(Me.cngAll)
         Me.Panel1.Controls.Add(Me.cbGain)
         Me.Panel1.Controls.Add(Me.cbLP)
         Me.Panel1.Controls.Add(Me.ckNotch)
@@ -331,7 +331,7 @@ Partial Class dlgRange
     Friend WithEvents ckNotch As System.Windows.Forms.CheckBox
     Friend WithEvents cbLP As System.Windows.Forms.ComboBox
     Friend WithEvents cbGain As System.Windows.Forms.ComboBox
-    Friend WithEvents CheckBox1 As System.Windows.Forms.CheckBox
+    Friend WithEvents cngAll As System.Windows.Forms.CheckBox
     Friend WithEvents Label2 As System.Windows.Forms.Label
     Friend WithEvents cngEnable As System.Windows.Forms.CheckBox
     Friend WithEvents cngHP As System.Windows.Forms.CheckBox

@@ -42,8 +42,8 @@ Public Class dlgRange
     ''' <summary>
     ''' Unchecking clears all five change boxes, even ones ticked by hand.
     ''' </summary>
-    Private Sub CheckBox1_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBox1.CheckedChanged
-        If CheckBox1.CheckState = CheckState.Checked Then
+    Private Sub CheckBox1_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cngAll.CheckedChanged
+        If cngAll.CheckState = CheckState.Checked Then
             cngEnable.CheckState = CheckState.Checked
             cngGain.CheckState = CheckState.Checked
             cngHP.CheckState = CheckState.Checked

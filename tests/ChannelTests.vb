@@ -39,7 +39,7 @@ Public Class ChannelTests
                               range.cbGain.SelectedIndex = 7
                               range.OK_Button.PerformClick()
                           End Sub)
-                   window.btnChangRange.PerformClick()
+                   window.btnChangeRange.PerformClick()
                    window.ChannelData.ClearSelection()
                    window.ChannelData.Rows(20).Selected = True
                    Dim counts() As Integer = Nothing
@@ -47,7 +47,7 @@ Public Class ChannelTests
                               Dim range As dlgRange = DirectCast(dialog, dlgRange)
                               counts = {range.cbHP.Items.Count, range.cbLP.Items.Count, range.cbGain.Items.Count}
                               range.rbSelected.Checked = True
-                              range.CheckBox1.Checked = True
+                              range.cngAll.Checked = True
                               range.ckEnable.Checked = True
                               range.ckNotch.Checked = True
                               range.cbHP.SelectedIndex = 4
@@ -55,7 +55,7 @@ Public Class ChannelTests
                               range.cbGain.SelectedIndex = 0
                               range.OK_Button.PerformClick()
                           End Sub)
-                   window.btnChangRange.PerformClick()
+                   window.btnChangeRange.PerformClick()
 
                    Assert.Equal(31D, stopAtLast)
                    Assert.Equal({8, 8, 8}, counts)
