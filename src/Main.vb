@@ -124,7 +124,6 @@ Public Class Main
         Dim buf As String = ""
         Dim rowIndex As Integer
         Dim mystr() As String = New String(8) {}
-        Dim readHead As String = "Chan" + ControlChars.Tab + "Enable" + ControlChars.Tab + "HighPas" + ControlChars.Tab + "Notch" + ControlChars.Tab + "LowPass" + ControlChars.Tab + "Gain"
         Try
             fd.InitialDirectory = lastPath
             fd.Filter = "DRADEREX files(*.am2)|*.am2|Text Files (*.txt)|*.txt|All Files (*.*)|*.*"
@@ -236,7 +235,7 @@ Public Class Main
                         End If
                     Finally
                         If objReader IsNot Nothing Then
-                            DirectCast(objReader, System.IDisposable).Dispose()
+                            objReader.Dispose()
                         End If
 
                     End Try
@@ -314,7 +313,7 @@ Public Class Main
         ReDim myDevList(deviceCount)
         'get details of each device connected
         ftStatus = myFTDI.GetDeviceList(myDevList)
-        If (ftStatus <> DirectCast(FT_STATUS.FT_OK, FT_STATUS)) Then
+        If (ftStatus <> FT_STATUS.FT_OK) Then
             MsgBox("failed to get device list (error " & ftStatus.ToString() & ")")
             Exit Sub
         End If
@@ -347,7 +346,7 @@ Public Class Main
         activeDevice = Array.FindIndex(myDevList, Function(d) d IsNot Nothing AndAlso d.SerialNumber = CStr(cbInstruments.SelectedItem))
         myFTDI.Close()
         ftStatus = myFTDI.OpenBySerialNumber(myDevList(activeDevice).SerialNumber)
-        If (ftStatus <> DirectCast(FT_STATUS.FT_OK, FT_STATUS)) Then
+        If (ftStatus <> FT_STATUS.FT_OK) Then
             MsgBox("failed to open device (error " & ftStatus.ToString() & ")")
             AddHandler cbInstruments.SelectedIndexChanged, AddressOf cbInstruments_SelectedIndexChanged
             Exit Sub
@@ -355,28 +354,28 @@ Public Class Main
 
         ' 115200 baud, 8 data bits, 1 stop bit, no parity, no flow control.
         ftStatus = myFTDI.SetBaudRate(115200)
-        If (ftStatus <> DirectCast(FT_STATUS.FT_OK, FT_STATUS)) Then
+        If (ftStatus <> FT_STATUS.FT_OK) Then
             MsgBox("failed to set baud rate (error " & ftStatus.ToString() & ")")
             AddHandler cbInstruments.SelectedIndexChanged, AddressOf cbInstruments_SelectedIndexChanged
             Exit Sub
         End If
 
         ftStatus = myFTDI.SetDataCharacteristics(FTDI.FT_DATA_BITS.FT_BITS_8, FTDI.FT_STOP_BITS.FT_STOP_BITS_1, FTDI.FT_PARITY.FT_PARITY_NONE)
-        If (ftStatus <> DirectCast(FT_STATUS.FT_OK, FT_STATUS)) Then
+        If (ftStatus <> FT_STATUS.FT_OK) Then
             MsgBox("failed to set data characteristics (error " & ftStatus.ToString() & ")")
             AddHandler cbInstruments.SelectedIndexChanged, AddressOf cbInstruments_SelectedIndexChanged
             Exit Sub
         End If
 
         ftStatus = myFTDI.SetFlowControl(FTDI.FT_FLOW_CONTROL.FT_FLOW_NONE, &H11, &H13)
-        If (ftStatus <> DirectCast(FT_STATUS.FT_OK, FT_STATUS)) Then
+        If (ftStatus <> FT_STATUS.FT_OK) Then
             MsgBox("failed to set flow control (error " & ftStatus.ToString() & ")")
             AddHandler cbInstruments.SelectedIndexChanged, AddressOf cbInstruments_SelectedIndexChanged
             Exit Sub
         End If
 
         ftStatus = myFTDI.SetTimeouts(5000, 0)
-        If (ftStatus <> DirectCast(FT_STATUS.FT_OK, FT_STATUS)) Then
+        If (ftStatus <> FT_STATUS.FT_OK) Then
             MsgBox("failed to set timeout (error " & ftStatus.ToString() & ")")
             AddHandler cbInstruments.SelectedIndexChanged, AddressOf cbInstruments_SelectedIndexChanged
             Exit Sub
@@ -488,7 +487,6 @@ Public Class Main
         Dim holdString As String
         Dim tempPoint As Integer
         Dim highcell() As Integer = New Integer() {2, 4, 5}
-        Dim boolTest As Boolean
         If DRADEREX_SendReceive(sendBytes, getBytes, 1000) Then
             ' Reply byte 2 of 206 or 205 ends the load with False before anything is changed.
             If getBytes(2) = 206 Then
@@ -500,48 +498,44 @@ Public Class Main
                 DRADEREX_MSG_ReadHardwareConfig = False
                 Exit Function
             End If
-            boolTest = getBytes(4) <> 0
-            boolTest = True
-            If boolTest Then
-                'Get highButter config
-                For i As Integer = 2 To 65
-                    tempPoint = ((i - 2) * 4)
-                    channelValues(tempPoint + 0) = getCustSet(getBytes((i + 3)), 0)
-                    channelValues(tempPoint + 1) = getCustSet(getBytes((i + 3)), 1)
-                    channelValues(tempPoint + 2) = getCustSet(getBytes((i + 3)), 2)
-                    channelValues(tempPoint + 3) = getCustSet(getBytes((i + 3)), 3)
-                Next
-                'Filter configuration
-                filterTypes(0) = getConfigVal(getBytes(123), getBytes(124), "")
-                filterTypes(1) = getConfigVal(getBytes(125), getBytes(126), "")
-                filterTypes(2) = getConfigVal(getBytes(127), getBytes(128), "")
-                filterTypes(3) = getConfigVal(getBytes(129), getBytes(130), "")
+            'Get highButter config
+            For i As Integer = 2 To 65
+                tempPoint = ((i - 2) * 4)
+                channelValues(tempPoint + 0) = getCustSet(getBytes((i + 3)), 0)
+                channelValues(tempPoint + 1) = getCustSet(getBytes((i + 3)), 1)
+                channelValues(tempPoint + 2) = getCustSet(getBytes((i + 3)), 2)
+                channelValues(tempPoint + 3) = getCustSet(getBytes((i + 3)), 3)
+            Next
+            'Filter configuration
+            filterTypes(0) = getConfigVal(getBytes(123), getBytes(124), "")
+            filterTypes(1) = getConfigVal(getBytes(125), getBytes(126), "")
+            filterTypes(2) = getConfigVal(getBytes(127), getBytes(128), "")
+            filterTypes(3) = getConfigVal(getBytes(129), getBytes(130), "")
 
-                ' Four tables of 24 values. Each value is a mantissa/exponent byte pair, and table
-                ' k starts at byte 131 + 48*k. Entries 0 to 15 get "Hz"; entries 16 to 23 get no
-                ' unit.
-                For k As Integer = 0 To 3
-                    For i As Integer = 0 To 47 Step 2
-                        tempPoint = i + 128 + 3 + k * 48
-                        If i > 31 Then 'make sure it the proper unit value
-                            holdString = ""
-                        Else
-                            holdString = "Hz"
-                        End If
-                        filterFreq(k, CInt(i / 2)) = getConfigVal(getBytes(tempPoint), getBytes(tempPoint + 1), holdString)
-                    Next
+            ' Four tables of 24 values. Each value is a mantissa/exponent byte pair, and table
+            ' k starts at byte 131 + 48*k. Entries 0 to 15 get "Hz"; entries 16 to 23 get no
+            ' unit.
+            For k As Integer = 0 To 3
+                For i As Integer = 0 To 47 Step 2
+                    tempPoint = i + 128 + 3 + k * 48
+                    If i > 31 Then 'make sure it the proper unit value
+                        holdString = ""
+                    Else
+                        holdString = "Hz"
+                    End If
+                    filterFreq(k, CInt(i / 2)) = getConfigVal(getBytes(tempPoint), getBytes(tempPoint + 1), holdString)
                 Next
-                'need to clear the channel configuration text
-                ChannelData.Rows.Clear()
-                'Now the filter options
-                For j As Integer = 0 To 2
-                    datagridCells = DirectCast(ChannelData.Columns(highcell(j)), DataGridViewComboBoxColumn)
-                    datagridCells.Items.Clear()
-                    For i As Integer = 0 To 7
-                        datagridCells.Items.Add(filterFreq(channelValues(0), (i + (j * 8))))
-                    Next
+            Next
+            'need to clear the channel configuration text
+            ChannelData.Rows.Clear()
+            'Now the filter options
+            For j As Integer = 0 To 2
+                datagridCells = DirectCast(ChannelData.Columns(highcell(j)), DataGridViewComboBoxColumn)
+                datagridCells.Items.Clear()
+                For i As Integer = 0 To 7
+                    datagridCells.Items.Add(filterFreq(channelValues(0), (i + (j * 8))))
                 Next
-            End If
+            Next
 
             DRADEREX_MSG_ReadHardwareConfig = True
         Else
@@ -944,19 +938,19 @@ Public Class Main
         Dim numBytesAvailable As UInteger
         If myFTDI.IsOpen Then
             ftStatus = myFTDI.Write(sendBytes, sendBytes.Length, numBytesSent)
-            If ftStatus = DirectCast(FT_STATUS.FT_OK, FT_STATUS) And numBytesSent = CType(sendBytes.Length, UInteger) Then
+            If ftStatus = FT_STATUS.FT_OK And numBytesSent = CType(sendBytes.Length, UInteger) Then
                 ' waitbar pumps the message loop, so other UI handlers can run while this call
                 ' waits, including ones that send commands.
                 waitbar(delay)
                 ftStatus = myFTDI.GetRxBytesAvailable(numBytesAvailable)
-                If ftStatus = DirectCast(FT_STATUS.FT_OK, FT_STATUS) Then
+                If ftStatus = FT_STATUS.FT_OK Then
                     ' getBytes is replaced here by an array one element longer than the bytes
                     ' received. The caller's preallocated size never matters, and the last element
                     ' is always zero. Callers test Length > 1, which holds whenever any byte
                     ' arrived.
                     ReDim getBytes(CType(numBytesAvailable, Integer))
                     ftStatus = myFTDI.Read(getBytes, numBytesAvailable, numBytesSent)
-                    If (ftStatus <> DirectCast(FT_STATUS.FT_OK, FT_STATUS)) Then
+                    If (ftStatus <> FT_STATUS.FT_OK) Then
                         MsgBox("failed to read (error " & ftStatus.ToString() & " )")
                         Return False
                     Else
@@ -991,10 +985,7 @@ Public Class Main
     ''' columns have no editing control.
     ''' </summary>
     Private Sub ChannelData_EditingControlShowing(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewEditingControlShowingEventArgs) Handles ChannelData.EditingControlShowing
-        Dim dataGridView As DataGridView = DirectCast(sender, DataGridView)
         e.CellStyle.BackColor = Color.White
-        Dim colIndex As Integer = dataGridView.CurrentCell.ColumnIndex
-        Dim rowIndex As Integer = dataGridView.CurrentCell.RowIndex
         Dim comboBox As ComboBox = DirectCast(e.Control, ComboBox)
 
         If (comboBox IsNot Nothing) Then
@@ -1382,7 +1373,7 @@ Public Class Main
                 MsgBox("Exception thrown when calling write eeprom")
                 ftStatus = FT_STATUS.FT_OTHER_ERROR
             End Try
-            If (ftStatus <> FTD2XX_NET.FTDI.FT_STATUS.FT_OK) Then
+            If (ftStatus <> FT_STATUS.FT_OK) Then
                 MsgBox("frailed to wrte device eeprom")
                 AddHandler cbInstruments.SelectedIndexChanged, AddressOf cbInstruments_SelectedIndexChanged
                 Exit Sub
