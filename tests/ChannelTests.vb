@@ -1,5 +1,5 @@
 ''' <summary>
-''' Jobs 3 to 7, 10 and 11: what the side panel, the grid and the Tools menu send to the instrument.
+''' What the side panel, the grid and the Tools menu send to the instrument.
 ''' A channel's first byte is bit 0 Off, bits 1-3 HighPass, bit 4 50 Hz, bit 5 Notch; the stand-in's
 ''' channels start as HighPass 2, LowPass 5, Gain 3.
 ''' </summary>

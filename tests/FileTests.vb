@@ -1,7 +1,7 @@
 Imports System.IO
 
 ''' <summary>
-''' Jobs 8 and 9: the tab-separated settings file, written and read through the File menu's dialogs.
+''' The tab-separated settings file, written and read through the File menu's dialogs.
 ''' </summary>
 Public Class FileTests
 

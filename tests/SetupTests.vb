@@ -1,5 +1,5 @@
 ''' <summary>
-''' Jobs 12 and 13: the service dialog and the first programming of a blank cable.
+''' The service dialog and the first programming of a blank cable.
 ''' </summary>
 Public Class SetupTests
 

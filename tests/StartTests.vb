@@ -1,5 +1,5 @@
 ''' <summary>
-''' Jobs 1, 2, 14 and 15: start, connect, about box, exit.
+''' Start, connect, about box, exit.
 ''' </summary>
 Public Class StartTests
 

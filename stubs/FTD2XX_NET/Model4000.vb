@@ -1,6 +1,6 @@
 ' STAND-IN: a plain simulated Model 4000 amplifier at the end of a SimulatedCable. It answers each message
-' that ElreNex sends (../shared/INSTRUMENT.md) at once, from its own state: every answer is &H81, the
-' command, a status byte, the data, &H81. Tests may set up and read its state through these fields.
+' that ElreNex sends at once, from its own state: every answer is &H81, the command, a status byte, the
+' data, &H81. Tests may set up and read its state through these fields.
 Public Class Model4000
 
     Public NumBoxes As Byte = 1
