@@ -42,7 +42,7 @@ Public Class dlgRange
     ''' <summary>
     ''' Unchecking clears all five change boxes, even ones ticked by hand.
     ''' </summary>
-    Private Sub CheckBox1_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cngAll.CheckedChanged
+    Private Sub cngAll_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cngAll.CheckedChanged
         If cngAll.CheckState = CheckState.Checked Then
             cngEnable.CheckState = CheckState.Checked
             cngGain.CheckState = CheckState.Checked
